@@ -1,0 +1,127 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmDelete
+#Region "Windows Form Designer generated code "
+	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
+		MyBase.New()
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+	End Sub
+	'Form overrides dispose to clean up the component list.
+	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing Then
+			If Not components Is Nothing Then
+				components.Dispose()
+			End If
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	'Required by the Windows Form Designer
+	Private components As System.ComponentModel.IContainer
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	Public WithEvents List1 As System.Windows.Forms.ListBox
+	Public WithEvents cmdCancel As System.Windows.Forms.Button
+	Public WithEvents cmdOK As System.Windows.Forms.Button
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	'NOTE: The following procedure is required by the Windows Form Designer
+	'It can be modified using the Windows Form Designer.
+	'Do not modify it using the code editor.
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmDelete))
+		Me.components = New System.ComponentModel.Container()
+		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+		Me.List1 = New System.Windows.Forms.ListBox
+		Me.cmdCancel = New System.Windows.Forms.Button
+		Me.cmdOK = New System.Windows.Forms.Button
+		Me.Label1 = New System.Windows.Forms.Label
+		Me.SuspendLayout()
+		Me.ToolTip1.Active = True
+		Me.BackColor = System.Drawing.Color.FromArgb(192, 192, 255)
+		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+		Me.Text = "Delete a category"
+		Me.ClientSize = New System.Drawing.Size(407, 302)
+		Me.Location = New System.Drawing.Point(3, 22)
+		Me.ControlBox = False
+		Me.Font = New System.Drawing.Font("Comic Sans MS", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.MaximizeBox = False
+		Me.MinimizeBox = False
+		Me.ShowInTaskbar = False
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.WindowsDefaultLocation
+		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+		Me.Enabled = True
+		Me.KeyPreview = False
+		Me.Cursor = System.Windows.Forms.Cursors.Default
+		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.HelpButton = False
+		Me.WindowState = System.Windows.Forms.FormWindowState.Normal
+		Me.Name = "frmDelete"
+		Me.List1.Size = New System.Drawing.Size(337, 76)
+		Me.List1.Location = New System.Drawing.Point(32, 120)
+		Me.List1.Sorted = True
+		Me.List1.TabIndex = 3
+		Me.List1.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.List1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+		Me.List1.BackColor = System.Drawing.SystemColors.Window
+		Me.List1.CausesValidation = True
+		Me.List1.Enabled = True
+		Me.List1.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.List1.IntegralHeight = True
+		Me.List1.Cursor = System.Windows.Forms.Cursors.Default
+		Me.List1.SelectionMode = System.Windows.Forms.SelectionMode.One
+		Me.List1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.List1.TabStop = True
+		Me.List1.Visible = True
+		Me.List1.MultiColumn = False
+		Me.List1.Name = "List1"
+		Me.cmdCancel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdCancel.BackColor = System.Drawing.Color.FromArgb(192, 192, 255)
+		Me.cmdCancel.Text = "Cancel"
+		Me.cmdCancel.Size = New System.Drawing.Size(105, 49)
+		Me.cmdCancel.Location = New System.Drawing.Point(264, 224)
+		Me.cmdCancel.TabIndex = 2
+		Me.cmdCancel.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdCancel.CausesValidation = True
+		Me.cmdCancel.Enabled = True
+		Me.cmdCancel.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdCancel.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdCancel.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdCancel.TabStop = True
+		Me.cmdCancel.Name = "cmdCancel"
+		Me.cmdOK.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.cmdOK.BackColor = System.Drawing.Color.FromArgb(192, 192, 255)
+		Me.cmdOK.Text = "OK"
+		Me.cmdOK.Size = New System.Drawing.Size(105, 49)
+		Me.cmdOK.Location = New System.Drawing.Point(32, 224)
+		Me.cmdOK.TabIndex = 1
+		Me.cmdOK.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdOK.CausesValidation = True
+		Me.cmdOK.Enabled = True
+		Me.cmdOK.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdOK.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdOK.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdOK.TabStop = True
+		Me.cmdOK.Name = "cmdOK"
+		Me.Label1.BackColor = System.Drawing.Color.FromArgb(192, 192, 255)
+		Me.Label1.Text = "Select the word list you want to delete:"
+		Me.Label1.Size = New System.Drawing.Size(449, 49)
+		Me.Label1.Location = New System.Drawing.Point(32, 40)
+		Me.Label1.TabIndex = 0
+		Me.Label1.Font = New System.Drawing.Font("Trebuchet MS", 12!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopLeft
+		Me.Label1.Enabled = True
+		Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label1.UseMnemonic = True
+		Me.Label1.Visible = True
+		Me.Label1.AutoSize = False
+		Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.None
+		Me.Label1.Name = "Label1"
+		Me.Controls.Add(List1)
+		Me.Controls.Add(cmdCancel)
+		Me.Controls.Add(cmdOK)
+		Me.Controls.Add(Label1)
+		Me.ResumeLayout(False)
+		Me.PerformLayout()
+	End Sub
+#End Region 
+End Class
