@@ -38,23 +38,10 @@ Friend Class frmSaveAs
     End Sub
 
     Private Sub txtName_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtName.KeyPress
-        Dim KeyAscii As Short = CShort(Asc(eventArgs.KeyChar))
-
-        ' Letters, space and backspace are kept only while the box holds fewer than 15 characters.
-        If KeyAscii = 13 Then
+        If eventArgs.KeyChar = Chr(13) Then
             cmdOK_Click(cmdOK, New System.EventArgs())
-        ElseIf ((KeyAscii >= 97 And KeyAscii <= 122) Or (KeyAscii = 8) Or (KeyAscii = 32) Or (KeyAscii >= 65 And KeyAscii <= 90)) AndAlso Len(txtName.Text) < 15 Then
-            'do nothing
         Else
-            KeyAscii = 0
-            FlashNBeep(txtName)
-        End If
-
-        eventArgs.KeyChar = Chr(KeyAscii)
-        ' Setting the code to zero alone would still pass a character; Handled stops the box from
-        ' taking it.
-        If KeyAscii = 0 Then
-            eventArgs.Handled = True
+            NameKeyPress(txtName, eventArgs)
         End If
     End Sub
 

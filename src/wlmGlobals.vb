@@ -117,6 +117,28 @@ Module wlmGlobals
     End Sub
 
     ''' <summary>
+    ''' The rule for a typed category name: letters, space and backspace are kept only while the box
+    ''' holds fewer than 15 characters, and any other key is refused with a flash and beeps.
+    ''' </summary>
+    Public Sub NameKeyPress(ByRef txtName As TextBox, ByVal eventArgs As KeyPressEventArgs)
+        Dim KeyAscii As Short = CShort(Asc(eventArgs.KeyChar))
+
+        If ((KeyAscii >= 97 And KeyAscii <= 122) Or (KeyAscii = 8) Or (KeyAscii = 32) Or (KeyAscii >= 65 And KeyAscii <= 90)) AndAlso Len(txtName.Text) < 15 Then
+            'do nothing
+        Else
+            KeyAscii = 0
+            FlashNBeep(txtName)
+        End If
+
+        eventArgs.KeyChar = Chr(KeyAscii)
+        ' Setting the code to zero alone would still pass a character; Handled stops the box from
+        ' taking it.
+        If KeyAscii = 0 Then
+            eventArgs.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Rebuilds glbVocabPathNames from VocabularyLists.txt, keeping only names whose .txt file
     ''' exists in Vocab Categories.
     ''' </summary>
