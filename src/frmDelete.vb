@@ -5,10 +5,10 @@ Friend Class frmDelete
 	
 	'===============================================================================
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
-		' Cancel is reported to the caller through frmMain.userCanceled. The form is only hidden,
-		' so Activated refills the list the next time it is shown.
+		' Cancel is reported to the caller through frmMain.userCanceled. Close only hides a dialog
+		' shown with ShowDialog, so Activated refills the list the next time it is shown.
 		frmMain.userCanceled = True
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	'===============================================================================
@@ -27,7 +27,7 @@ Friend Class frmDelete
 		glbFileModifiedSinceLastSave = False
 		' Tells the caller a category was really deleted.
 		frmMain.userCanceled = False
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	'===============================================================================

@@ -16,7 +16,7 @@ Friend Class frmDuplicate
 				If Inlist(.Text, glbVocabPathNames, glbNumVocabPathNames) <= 0 Then
 					glbImportedCategory = frmRename.txtName.Text
 					SkipCategory = False
-					Me.Hide()
+					Me.Close()
 				End If
 			End With
 			
@@ -26,16 +26,16 @@ Friend Class frmDuplicate
 	Private Sub cmdReplace_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReplace.Click
 		' Replace keeps glbImportedCategory unchanged.
 		SkipCategory = False
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	Private Sub cmdSkip_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSkip.Click
 		' SkipCategory is left as the caller set it.
-		Me.Hide()
+		Me.Close()
 	End Sub
 	
 	Private Sub frmDuplicate_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
-		' Rebuilt on every activation, because the hidden form is shown again for each duplicate.
+		' Rebuilt on every activation, because the closed dialog is shown again for each duplicate.
 		lblDir1.Text = "Unfortunately," & Environment.NewLine & Environment.NewLine & glbImportedCategory & Environment.NewLine & Environment.NewLine & "is already a category. What would you like to do?" & Environment.NewLine & Environment.NewLine & "*  Replace the old category with the imported category" & Environment.NewLine & "*  Give the imported category a new name" & Environment.NewLine & "*  Just skip the imported category."
 	End Sub
 End Class

@@ -8,7 +8,7 @@ Friend Class frmNewSure
         frmMain.txtEditor.Visible = True
         frmMain.lblVisibleHelp.Text = glbVisibleHelp(2)
         frmMain.mnuEnable_All()
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdNew_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNew.Click
@@ -18,7 +18,7 @@ Friend Class frmNewSure
         frmMain.txtEditor.Visible = True
         frmMain.lblVisibleHelp.Text = glbVisibleHelp(2)
         frmMain.mnuEnable_All()
-        Me.Hide()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Runs on every activation, so the question always shows the name currently in frmAddCategory.

@@ -3,14 +3,14 @@ Friend Class frmOpen
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         frmMain.userCanceled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
         ' A hidden list means there are no word lists, so OK behaves like cancel.
         If List1.Visible = False Then
             frmMain.userCanceled = True
-            Me.Hide()
+            Me.Close()
         Else
             Dim itemSelected As Int16
             itemSelected = List1.SelectedIndex
@@ -23,7 +23,7 @@ Friend Class frmOpen
                 glbFileModifiedSinceLastSave = False
                 frmMain.userCanceled = False
             End If
-            Me.Hide()
+            Me.Close()
         End If
     End Sub
    

@@ -2,14 +2,15 @@ Friend Class frmSaveAs
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Hides rather than closes, so the form object and its controls live on for the next showing.
+    ''' Close only hides a dialog shown with ShowDialog, so the form object and its controls live on for
+    ''' the next showing.
     ''' </summary>
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
-		Me.Hide()
+		Me.Close()
 	End Sub
 
     Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
-        ' Names of one character are ignored, and the form just hides without saving.
+        ' Names of one character are ignored, and the form just closes without saving.
         If Len(txtName.Text) > 1 Then ' two letters minimum
             ' The match ignores case, so "Dogs" finds "dogs"; the save goes on only if the replace
             ' dialog sets glbConfirmReplace back to True.
@@ -17,7 +18,7 @@ Friend Class frmSaveAs
                 glbConfirmReplace = False
                 frmReplaceReally.ShowDialog()
                 If glbConfirmReplace = False Then
-                    Me.Hide()
+                    Me.Close()
                     Exit Sub
                 End If
             End If
@@ -25,7 +26,7 @@ Friend Class frmSaveAs
             frmMain.txtEditor_SaveEntries()
             frmMain.lblCategoryLabel.Text = "category: " & txtName.Text
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 
 
