@@ -191,9 +191,10 @@ ImportCanceled:
             mnuEnable_All()
             glbFileModifiedSinceLastSave = False
             ProgramMadeChange = True 'TO PREVENT "GET" FROM FILE
-            ' Clearing raises TextChanged first. SetUpUndoStack then resets the history so the
-            ' empty list is the base.
-            txtEditor.Text = ""
+            ' Only a name that is not a category yet starts empty here; frmNewSure has already cleared
+            ' or loaded the editor for one that is. Clearing raises TextChanged first. SetUpUndoStack
+            ' then resets the history so the editor's text is the base.
+            If Inlist(glbCurrentCategory, glbVocabPathNames, glbNumVocabPathNames) = 0 Then txtEditor.Text = ""
             SetUpUndoStack()
         End If
 
