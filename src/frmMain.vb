@@ -361,7 +361,7 @@ Oops2:
         End
     End Sub
     ''' <summary>
-    ''' Writes one lowercased line per CR-ended run of text to file 6, which the caller must already
+    ''' Writes one lowercased line per CR- or LF-ended run of text to file 6, which the caller must already
     ''' have open. Empty runs are dropped, so blank lines never reach the file.
     ''' </summary>
     Private Sub txtEditor_WriteVocabWords()
@@ -375,15 +375,13 @@ Oops2:
         For CurIndex = 1 To StringLen
             CurChar = Mid(txtEditor.Text, CurIndex, 1)
             Select Case Asc(CurChar)
-                Case 10
-                    ' An LF only moves the start past itself, so a CR LF pair or the CR LF LF from
-                    ' loading ends just one word.
-                    beginIndex = CurIndex + 1
-                Case 13
+                Case 10, 13
+                    ' A CR or an LF ends a word, and an empty run writes nothing, so a CR LF pair,
+                    ' the lone LF of Mono's NewLine or the CR LF LF from loading ends just one word.
                     If beginIndex < CurIndex Then
                         PrintLine(6, LCase(Mid(txtEditor.Text, beginIndex, CurIndex - beginIndex)))
-                        beginIndex = CurIndex + 1
                     End If
+                    beginIndex = CurIndex + 1
             End Select
         Next CurIndex
 
