@@ -50,6 +50,8 @@ Friend Class frmDelete
 			End If
 		Next CategoryIndex
 		FileClose(6)
+		' Rereads the names, so a later save does not write the deleted one back.
+		ReadInListOfCategories()
 		
 		'If it is not an original data file, delete it.
 		If Inlist(Category, glbOriginalDataFiles, glbNOriginalDataFiles) <= 0 Then
