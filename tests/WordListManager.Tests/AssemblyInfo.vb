@@ -1,0 +1,1 @@
+<Assembly: NUnit.Framework.Apartment(System.Threading.ApartmentState.STA)>

@@ -1,0 +1,126 @@
+Public Class EditorTests
+
+    Public Shared Sub OpenList(ByVal name As String)
+        Answer(Forms.frmOpen, Sub()
+                                  Forms.frmOpen.List1.SelectedItem = name
+                                  Forms.frmOpen.cmdOK.PerformClick()
+                              End Sub)
+        Main.mnuOpen_Click(Nothing, Nothing)
+    End Sub
+
+    <Test>
+    Public Sub OpenLoadsTheWordsIntoTheEditor()
+        FreshHost()
+        OpenList("dogs")
+        Assert.That(Main.lblCategoryLabel.Text, [Is].EqualTo("category: dogs"))
+        Assert.That(Main.txtEditor.Visible, [Is].True)
+        Assert.That(Main.txtEditor.Text.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries), [Is].EqualTo({"beagle", "boxer", "collie", "poodle"}))
+        Assert.That(Main.mnuSave.Enabled, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub NeverMindLeavesTheEditorAsItWas()
+        FreshHost()
+        OpenList("dogs")
+        Answer(Forms.frmOpen, Sub() Forms.frmOpen.cmdCancel.PerformClick())
+        Main.mnuOpen_Click(Nothing, Nothing)
+        Assert.That(Main.lblCategoryLabel.Text, [Is].EqualTo("category: dogs"))
+        Assert.That(Main.txtEditor.Text, Does.StartWith("beagle"))
+    End Sub
+
+    <Test>
+    Public Sub SaveWritesTheWordsOneALineLowercasedWithoutBlankLines()
+        Dim dir As String = FreshHost()
+        OpenList("dogs")
+        Main.txtEditor.Text = "Beagle" & vbCrLf & vbCrLf & "PUG" & vbLf & vbLf & "collie" & vbCrLf
+        AnswerMessageBox()
+        Main.mnuSave_Click(Nothing, Nothing)
+        Assert.That(MessageShown, [Is].EqualTo("Word list was saved."))
+        Assert.That(Words(dir, "dogs"), [Is].EqualTo({"beagle", "pug", "collie"}))
+        Assert.That(Lists(dir), Does.Contain("dogs"))
+    End Sub
+
+    <Test>
+    Public Sub UndoAndRedoStepThroughChangesAndStopAtEitherEnd()
+        FreshHost()
+        OpenList("dogs")
+        Dim loaded As String = Main.txtEditor.Text
+        Main.txtEditor.Text = "a"
+        Main.txtEditor.Text = "ab"
+        Main.mnuUndo_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo("a"))
+        Main.mnuUndo_Click(Nothing, Nothing)
+        Main.mnuUndo_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo(loaded))
+        Main.mnuRedo_Click(Nothing, Nothing)
+        Main.mnuRedo_Click(Nothing, Nothing)
+        Main.mnuRedo_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo("ab"))
+        Main.txtEditor.Text = "abc"
+        Main.mnuUndo_Click(Nothing, Nothing)
+        Main.mnuRedo_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo("abc"))
+    End Sub
+
+    <Test>
+    Public Sub CutCopyAndPasteGoThroughTheClipboard()
+        FreshHost()
+        OpenList("dogs")
+        Main.txtEditor.Text = "cat" & vbCrLf & "dog"
+        Main.txtEditor.Select(5, 3)
+        Main.mnuCut_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo("cat" & vbCrLf))
+        Assert.That(Clipboard.GetText(), [Is].EqualTo("dog"))
+        Main.txtEditor.Select(0, 3)
+        Main.mnuCopy_Click(Nothing, Nothing)
+        Assert.That(Clipboard.GetText(), [Is].EqualTo("cat"))
+        Main.txtEditor.Select(0, 0)
+        Main.mnuPaste_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo("catcat" & vbCrLf))
+        Assert.That(glbFileModifiedSinceLastSave, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub TypedCapitalGoesInLowercaseAndSpaceOrDigitIsRefused()
+        FreshHost()
+        OpenList("dogs")
+        Main.txtEditor.Select(0, 0)
+        TypeInto(Main.txtEditor, "Q 1.")
+        Assert.That(Main.txtEditor.Text, Does.StartWith("qbeagle"))
+        Assert.That(glbFileModifiedSinceLastSave, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub DeleteRemovesAUserListsFileKeepsAnOriginalsAndSaveDoesNotBringThemBack()
+        Dim dir As String = FreshHost()
+        System.IO.File.WriteAllLines(Path.Combine(dir, "Vocab Categories", "birds.txt"), {"robin"})
+        System.IO.File.AppendAllLines(Path.Combine(dir, "VocabularyLists.txt"), {"birds"})
+        OpenList("dogs")
+        For Each name As String In {"birds", "animals"}
+            Answer(Forms.frmDelete, Sub()
+                                        Forms.frmDelete.List1.SelectedItem = name
+                                        Forms.frmDelete.cmdOK.PerformClick()
+                                    End Sub)
+            Main.mnuDeleteList_Click(Nothing, Nothing)
+        Next
+        Assert.That(System.IO.File.Exists(Path.Combine(dir, "Vocab Categories", "birds.txt")), [Is].False)
+        Assert.That(System.IO.File.Exists(Path.Combine(dir, "Vocab Categories", "animals.txt")), [Is].True)
+        Assert.That(Lists(dir), [Is].EqualTo({"dogs", "fruits and veggies", "sports"}))
+        Main.txtEditor_SaveEntries()
+        Assert.That(Lists(dir), [Is].EqualTo({"dogs", "fruits and veggies", "sports"}))
+    End Sub
+
+    <Test>
+    Public Sub DeletingTheOpenListClearsTheEditor()
+        FreshHost()
+        OpenList("sports")
+        Answer(Forms.frmDelete, Sub()
+                                    Forms.frmDelete.List1.SelectedItem = "sports"
+                                    Forms.frmDelete.cmdOK.PerformClick()
+                                End Sub)
+        Main.mnuDeleteList_Click(Nothing, Nothing)
+        Assert.That(glbCurrentCategory, [Is].EqualTo(""))
+        Assert.That(Main.txtEditor.Visible, [Is].False)
+        Assert.That(Main.mnuSave.Enabled, [Is].False)
+    End Sub
+End Class
