@@ -1,0 +1,73 @@
+Public Class ImportExportTests
+
+    Private Function ImportFile(ByVal ParamArray lines() As String) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".fse")
+        System.IO.File.WriteAllLines(file, lines)
+        Return file
+    End Function
+
+    <Test>
+    Public Sub ExportOfTwoListsImportsIntoAFreshHostAsTheSameLists()
+        Dim dir As String = FreshHost()
+        System.IO.File.WriteAllLines(Path.Combine(dir, "Vocab Categories", "birds.txt"), {"robin", "crow"})
+        System.IO.File.WriteAllLines(Path.Combine(dir, "Vocab Categories", "fish.txt"), {"trout"})
+        System.IO.File.AppendAllLines(Path.Combine(dir, "VocabularyLists.txt"), {"birds", "fish"})
+        Dim file As String = ImportFile()
+        Answer(Forms.frmExport, Sub()
+                                    Forms.frmExport.List1.SelectedItems.Add("fish")
+                                    Forms.frmExport.List1.SelectedItems.Add("birds")
+                                    Forms.frmExport.ExportCategories(file)
+                                    Forms.frmExport.cmdCancel.PerformClick()
+                                End Sub)
+        Main.mnuExport_Click(Nothing, Nothing)
+        Assert.That(System.IO.File.ReadAllLines(file), [Is].EqualTo({"***birds", "robin", "crow", "***fish", "trout"}))
+
+        Dim fresh As String = FreshHost()
+        ImportCategories(file)
+        Assert.That(Words(fresh, "birds"), [Is].EqualTo({"robin", "crow"}))
+        Assert.That(Words(fresh, "fish"), [Is].EqualTo({"trout"}))
+        Assert.That(Lists(fresh), [Is].EqualTo({"animals", "dogs", "fruits and veggies", "sports", "birds", "fish"}))
+    End Sub
+
+    <Test>
+    Public Sub AnImportedNameThatExistsIsReplacedRenamedOrSkipped()
+        Dim dir As String = FreshHost()
+        Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdReplace.PerformClick())
+        ImportCategories(ImportFile("***dogs", "Pug"))
+        Assert.That(Words(dir, "dogs"), [Is].EqualTo({"pug"}))
+
+        Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdRename.PerformClick())
+        Answer(Forms.frmRename, Sub()
+                                    TypeInto(Forms.frmRename.txtName, "wild")
+                                    Forms.frmRename.cmdOK.PerformClick()
+                                End Sub)
+        ImportCategories(ImportFile("***animals", "Gnu"))
+        Assert.That(Words(dir, "wild"), [Is].EqualTo({"gnu"}))
+        Assert.That(Words(dir, "animals"), [Is].EqualTo({"cat", "cow", "horse", "rabbit", "zebra"}))
+
+        Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdSkip.PerformClick())
+        ImportCategories(ImportFile("***sports", "Luge"))
+        Assert.That(Words(dir, "sports"), [Is].EqualTo({"golf", "hockey", "soccer", "tennis"}))
+        Assert.That(Lists(dir), [Is].EqualTo({"animals", "dogs", "fruits and veggies", "sports", "wild"}))
+    End Sub
+
+    <Test>
+    Public Sub AFileThatDoesNotStartWithAsterisksIsRefused()
+        Dim dir As String = FreshHost()
+        Dim file As String = ImportFile("birds", "robin")
+        AnswerMessageBox()
+        ImportCategories(file)
+        Assert.That(MessageShown, [Is].EqualTo(file & " has errors in it."))
+        Assert.That(Lists(dir), [Is].EqualTo({"animals", "dogs", "fruits and veggies", "sports"}))
+        Assert.That(Directory.GetFiles(Path.Combine(dir, "Vocab Categories")).Length, [Is].EqualTo(4))
+    End Sub
+
+    <Test>
+    Public Sub ASectionNamedOutsideTheCategoriesFolderIsSkipped()
+        Dim dir As String = FreshHost()
+        ImportCategories(ImportFile("***..\x", "word", "***birds", "robin"))
+        Assert.That(System.IO.File.Exists(Path.Combine(dir, "x.txt")), [Is].False)
+        Assert.That(Words(dir, "birds"), [Is].EqualTo({"robin"}))
+        Assert.That(Lists(dir), [Is].EqualTo({"animals", "dogs", "fruits and veggies", "sports", "birds"}))
+    End Sub
+End Class
