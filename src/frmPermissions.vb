@@ -23,8 +23,9 @@ Partial Friend Class frmPermissions
 
         Try
             System.Diagnostics.Process.Start(startInfo)
-            ' The unelevated copy exits only after the elevated one has started.
-            System.Windows.Forms.Application.Exit()
+            ' The unelevated copy exits only after the elevated one has started. End, as Quit uses,
+            ' because under Mono Application.Exit here leaves the process running without a window.
+            End
         Catch
             ' The user refused to allow privileges elevation.
             Label1.Text = "Sorry, you have to run this in administrator mode to make changes to the vocabulary lists."
