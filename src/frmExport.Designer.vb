@@ -59,6 +59,7 @@ Partial Class frmExport
         '
         'List1
         '
+        Me.List1.BackColor = System.Drawing.SystemColors.Window
         Me.List1.Font = New System.Drawing.Font("Trebuchet MS", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.List1.Location = New System.Drawing.Point(32, 88)
         Me.List1.Name = "List1"

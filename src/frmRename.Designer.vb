@@ -72,7 +72,7 @@ Partial Class frmRename
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(393, 89)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Type a new name for the imported category." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Only 15 letters, please.  Please, no punctuation."
+        Me.Label1.Text = "Type a new name." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Only 15 letters, please.  Please, no punctuation."
         '
         'frmRename
         '

@@ -111,6 +111,6 @@ Public Class DialogTests
                                    Forms.frmAbout.cmdOK.PerformClick()
                                End Sub)
         Main.mnuHelpAbout_Click(Nothing, Nothing)
-        Assert.That(shown, Does.StartWith("WordListManager").And.Contain("Version 1.0.0.0"))
+        Assert.That(shown, Does.StartWith("Word List Manager").And.Contain("Version 1.0.0.0"))
     End Sub
 End Class
