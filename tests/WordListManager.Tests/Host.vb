@@ -30,8 +30,9 @@ Module Host
     ''' </summary>
     Public Function FreshHost() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "wlm-" & Guid.NewGuid().ToString("N"))
-        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "host"), "*", SearchOption.AllDirectories)
-            Dim target As String = dir & f.Substring(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "host").Length)
+        Dim sample As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "host")
+        For Each f As String In Directory.GetFiles(sample, "*", SearchOption.AllDirectories)
+            Dim target As String = dir & f.Substring(sample.Length)
             Directory.CreateDirectory(Path.GetDirectoryName(target))
             System.IO.File.Copy(f, target)
         Next
