@@ -59,41 +59,55 @@ Module Host
     End Function
 
     ''' <summary>
-    ''' Runs act once the dialog is next shown and active, as a user's click would come. A dialog
-    ''' that the window manager leaves inactive, as it may with no user input, gets the activation
-    ''' that the user's click on it would give.
+    ''' Runs act once the dialog is next shown and has had its Activated event, as a user's click
+    ''' would come; the window being active is not enough, as under Mono that event can come later.
+    ''' A dialog that gets no Activated event within two seconds, as under Mono it may with no user
+    ''' input, gets the activation that the user's click on it would give.
     ''' </summary>
     Public Sub Answer(ByVal dialog As Form, ByVal act As Action)
         Dim timer As New Timer With {.Interval = 100}
         Dim waited As Integer = 0
+        Dim activated As Boolean = False
+        Dim onActivated As EventHandler = Sub() activated = True
+        AddHandler dialog.Activated, onActivated
         AddHandler timer.Tick, Sub()
                                    If Not dialog.Visible Then Return
-                                   If Form.ActiveForm IsNot dialog Then
+                                   If Not activated Then
                                        waited += 1
-                                       If waited < 5 Then
+                                       If waited < 20 Then
                                            dialog.Activate()
                                            Return
                                        End If
                                        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {EventArgs.Empty})
                                    End If
                                    timer.Stop()
+                                   RemoveHandler dialog.Activated, onActivated
                                    act()
                                End Sub
         timer.Start()
     End Sub
 
     ''' <summary>
-    ''' Types keys into the box as a user would, once its window has the focus.
+    ''' Types keys into the box as a user would, and returns when the box has handled a key press
+    ''' for each key. Mono's SendKeys hands the keys to the active window, and drops them when there
+    ''' is none, so they are sent only once the box's window is active and the box has the focus.
     ''' </summary>
     Public Sub TypeInto(ByVal box As TextBox, ByVal keys As String)
         Dim until As Date = Now.AddSeconds(10)
+        Dim pressed As Integer = 0
+        Dim count As KeyPressEventHandler = Sub() pressed += 1
         box.FindForm().Activate()
-        Do Until box.Focused OrElse Now > until
+        Do Until (box.Focused AndAlso Form.ActiveForm Is box.FindForm()) OrElse Now > until
             box.Focus()
             Application.DoEvents()
         Loop
+        AddHandler box.KeyPress, count
         SendKeys.SendWait(keys)
-        Application.DoEvents()
+        until = Now.AddSeconds(10)
+        Do Until pressed >= keys.Length OrElse Now > until
+            Application.DoEvents()
+        Loop
+        RemoveHandler box.KeyPress, count
     End Sub
 
     ''' <summary>
