@@ -34,8 +34,9 @@ Friend Class frmDuplicate
 		Me.Close()
 	End Sub
 	
-	Private Sub frmDuplicate_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
-		' Rebuilt on every activation, because the closed dialog is shown again for each duplicate.
+	Private Sub frmDuplicate_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated, MyBase.VisibleChanged
+		' Rebuilt at every showing, because the closed dialog is shown again for each duplicate. Under
+		' Mono a showing right after frmRename has closed gets no Activated, but VisibleChanged comes.
 		lblDir1.Text = "Unfortunately," & Environment.NewLine & Environment.NewLine & glbImportedCategory & Environment.NewLine & Environment.NewLine & "is already a category. What would you like to do?" & Environment.NewLine & Environment.NewLine & "*  Replace the old category with the imported category" & Environment.NewLine & "*  Give the imported category a new name" & Environment.NewLine & "*  Just skip the imported category."
 	End Sub
 End Class

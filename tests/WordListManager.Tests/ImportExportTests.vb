@@ -36,17 +36,24 @@ Public Class ImportExportTests
         ImportCategories(ImportFile("***dogs", "Pug"))
         Assert.That(Words(dir, "dogs"), [Is].EqualTo({"pug"}))
 
-        Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdRename.PerformClick())
+        ' The second duplicate of one file is skipped; its question is read as the dialog shows,
+        ' before Answer gives it an activation.
+        Dim asked As String = Nothing
+        Dim onShow As EventHandler = Sub() If Forms.frmDuplicate.Visible Then asked = Forms.frmDuplicate.lblDir1.Text
+        Answer(Forms.frmDuplicate, Sub()
+                                       Forms.frmDuplicate.cmdRename.PerformClick()
+                                       AddHandler Forms.frmDuplicate.VisibleChanged, onShow
+                                       Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdSkip.PerformClick())
+                                   End Sub)
         Answer(Forms.frmRename, Sub()
                                     TypeInto(Forms.frmRename.txtName, "wild")
                                     Forms.frmRename.cmdOK.PerformClick()
                                 End Sub)
-        ImportCategories(ImportFile("***animals", "Gnu"))
+        ImportCategories(ImportFile("***animals", "Gnu", "***sports", "Luge"))
+        RemoveHandler Forms.frmDuplicate.VisibleChanged, onShow
+        Assert.That(asked, Does.Contain(Environment.NewLine & "sports" & Environment.NewLine))
         Assert.That(Words(dir, "wild"), [Is].EqualTo({"gnu"}))
         Assert.That(Words(dir, "animals"), [Is].EqualTo({"cat", "cow", "horse", "rabbit", "zebra"}))
-
-        Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdSkip.PerformClick())
-        ImportCategories(ImportFile("***sports", "Luge"))
         Assert.That(Words(dir, "sports"), [Is].EqualTo({"golf", "hockey", "soccer", "tennis"}))
         Assert.That(Lists(dir), [Is].EqualTo({"animals", "dogs", "fruits and veggies", "sports", "wild"}))
     End Sub
