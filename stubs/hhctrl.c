@@ -38,6 +38,8 @@ int HtmlHelpA(int hwndCaller, const char *pszFile, int uCommand, const char *dwD
     argv[0] = "xchm";
     argv[1] = url;
     argv[2] = NULL;
+    /* Else wxWidgets maps .htm to application/xhtml+xml, and xchm shows the topic as source. */
+    setenv("wx_filesys_no_mimetypesmanager", "1", 1);
     ok = posix_spawnp(&pid, "xchm", NULL, NULL, argv, environ) == 0;
     free(url);
     free(path);
