@@ -14,7 +14,7 @@ Friend Class frmDuplicate
 			With frmRename.txtName
 				' A new name that already exists also leaves this dialog open.
 				If Inlist(.Text, glbVocabPathNames, glbNumVocabPathNames) <= 0 Then
-					glbImportedCategory = frmRename.txtName.Text
+					glbImportedCategory = LCase(frmRename.txtName.Text)
 					SkipCategory = False
 					Me.Close()
 				End If

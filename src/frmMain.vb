@@ -334,7 +334,7 @@ ImportCanceled:
 
         'WRITE THE GLOSS VOCAB FILE TO THE CURRENT VOCAB DIRECTORY
         Dim FileName As String
-        FileName = glbFingerspellerAppPath & "\Vocab Categories\" & glbCurrentCategory & ".txt"
+        FileName = glbFingerspellerAppPath & "\Vocab Categories\" & LCase(glbCurrentCategory) & ".txt"
 
         ' From here on a failure reports the category file instead of the list file.
         On Error GoTo Oops2

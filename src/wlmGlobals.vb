@@ -185,8 +185,9 @@ FileErrorHandler:
 
     ''' <summary>
     ''' Each section starts with a line "***Name", and the nonblank lines after it are lowercased
-    ''' into Vocab Categories\Name.txt. For example, "***birds", "Robin", "", "Crow" writes
-    ''' birds.txt holding "robin" and "crow". A first line without "***" rejects the file.
+    ''' into Vocab Categories\name.txt, the name lowercased too. For example, "***Birds", "Robin",
+    ''' "", "Crow" writes birds.txt holding "robin" and "crow". A first line without "***" rejects
+    ''' the file.
     ''' </summary>
     Public Sub ImportCategories(ByRef importFile As String)
         Dim catFileName As String
@@ -202,7 +203,7 @@ FileErrorHandler:
             GoTo importNotOK
         Else 'start new list
             ' Takes everything after the three asterisks, so a bare "***" gives an empty name.
-            glbImportedCategory = Mid(thisLine, 4, Len(thisLine) - 3)
+            glbImportedCategory = LCase(Mid(thisLine, 4, Len(thisLine) - 3))
             ' frmDuplicate opens with SkipCategory already True, and the section is written only
             ' if it comes back False.
             If Inlist(glbImportedCategory, glbVocabPathNames, glbNumVocabPathNames) > 0 Then
@@ -237,7 +238,7 @@ FileErrorHandler:
                 'if at *** line, then close the current file and start the next file
                 If Mid(thisLine, 1, 3) = "***" Then
                     FileClose(6)
-                    glbImportedCategory = Mid(thisLine, 4, Len(thisLine) - 3)
+                    glbImportedCategory = LCase(Mid(thisLine, 4, Len(thisLine) - 3))
                     ' Reset for each section so one skip does not carry into the next header.
                     SkipCategory = False
                     If Inlist(glbImportedCategory, glbVocabPathNames, glbNumVocabPathNames) > 0 Then

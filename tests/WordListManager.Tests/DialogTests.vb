@@ -1,6 +1,6 @@
 Public Class DialogTests
 
-    Private Sub NewList(ByVal name As String)
+    Public Shared Sub NewList(ByVal name As String)
         Answer(Forms.frmAddCategory, Sub()
                                          Forms.frmAddCategory.txtName.Text = name
                                          Forms.frmAddCategory.cmdOK.PerformClick()

@@ -8,6 +8,14 @@ Public Class EditorTests
         Main.mnuOpen_Click(Nothing, Nothing)
     End Sub
 
+    Public Shared Sub DeleteList(ByVal name As String)
+        Answer(Forms.frmDelete, Sub()
+                                    Forms.frmDelete.List1.SelectedItem = name
+                                    Forms.frmDelete.cmdOK.PerformClick()
+                                End Sub)
+        Main.mnuDeleteList_Click(Nothing, Nothing)
+    End Sub
+
     <Test>
     Public Sub OpenLoadsTheWordsIntoTheEditor()
         FreshHost()
@@ -93,16 +101,16 @@ Public Class EditorTests
     <Test>
     Public Sub DeleteRemovesAUserListsFileKeepsAnOriginalsAndSaveDoesNotBringThemBack()
         Dim dir As String = FreshHost()
-        System.IO.File.WriteAllLines(Path.Combine(dir, "Vocab Categories", "birds.txt"), {"robin"})
-        System.IO.File.AppendAllLines(Path.Combine(dir, "VocabularyLists.txt"), {"birds"})
+        DialogTests.NewList("Birds")
+        Main.txtEditor.Text = "robin"
+        Main.txtEditor_SaveEntries()
+        DeleteList("animals")
+        ' A name typed with capitals is kept in lowercase, and its list still opens.
+        Assert.That(Lists(dir), [Is].EqualTo({"dogs", "fruits and veggies", "sports", "birds"}))
+        OpenList("birds")
+        Assert.That(Main.txtEditor.Text, Does.StartWith("robin"))
         OpenList("dogs")
-        For Each name As String In {"birds", "animals"}
-            Answer(Forms.frmDelete, Sub()
-                                        Forms.frmDelete.List1.SelectedItem = name
-                                        Forms.frmDelete.cmdOK.PerformClick()
-                                    End Sub)
-            Main.mnuDeleteList_Click(Nothing, Nothing)
-        Next
+        DeleteList("birds")
         Assert.That(System.IO.File.Exists(Path.Combine(dir, "Vocab Categories", "birds.txt")), [Is].False)
         Assert.That(System.IO.File.Exists(Path.Combine(dir, "Vocab Categories", "animals.txt")), [Is].True)
         Assert.That(Lists(dir), [Is].EqualTo({"dogs", "fruits and veggies", "sports"}))
@@ -114,11 +122,7 @@ Public Class EditorTests
     Public Sub DeletingTheOpenListClearsTheEditor()
         FreshHost()
         OpenList("sports")
-        Answer(Forms.frmDelete, Sub()
-                                    Forms.frmDelete.List1.SelectedItem = "sports"
-                                    Forms.frmDelete.cmdOK.PerformClick()
-                                End Sub)
-        Main.mnuDeleteList_Click(Nothing, Nothing)
+        DeleteList("sports")
         Assert.That(glbCurrentCategory, [Is].EqualTo(""))
         Assert.That(Main.txtEditor.Visible, [Is].False)
         Assert.That(Main.mnuSave.Enabled, [Is].False)

@@ -33,7 +33,7 @@ Public Class ImportExportTests
     Public Sub AnImportedNameThatExistsIsReplacedRenamedOrSkipped()
         Dim dir As String = FreshHost()
         Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdReplace.PerformClick())
-        ImportCategories(ImportFile("***dogs", "Pug"))
+        ImportCategories(ImportFile("***Dogs", "Pug"))
         Assert.That(Words(dir, "dogs"), [Is].EqualTo({"pug"}))
 
         ' The second duplicate of one file is skipped; its question is read as the dialog shows,
@@ -46,7 +46,7 @@ Public Class ImportExportTests
                                        Answer(Forms.frmDuplicate, Sub() Forms.frmDuplicate.cmdSkip.PerformClick())
                                    End Sub)
         Answer(Forms.frmRename, Sub()
-                                    TypeInto(Forms.frmRename.txtName, "wild")
+                                    TypeInto(Forms.frmRename.txtName, "Wild")
                                     Forms.frmRename.cmdOK.PerformClick()
                                 End Sub)
         ImportCategories(ImportFile("***animals", "Gnu", "***sports", "Luge"))
@@ -72,9 +72,12 @@ Public Class ImportExportTests
     <Test>
     Public Sub ASectionNamedOutsideTheCategoriesFolderIsSkipped()
         Dim dir As String = FreshHost()
-        ImportCategories(ImportFile("***..\x", "word", "***birds", "robin"))
+        ImportCategories(ImportFile("***..\x", "word", "***Birds", "robin"))
         Assert.That(System.IO.File.Exists(Path.Combine(dir, "x.txt")), [Is].False)
         Assert.That(Words(dir, "birds"), [Is].EqualTo({"robin"}))
         Assert.That(Lists(dir), [Is].EqualTo({"animals", "dogs", "fruits and veggies", "sports", "birds"}))
+        EditorTests.DeleteList("sports")
+        EditorTests.OpenList("birds")
+        Assert.That(Main.lblCategoryLabel.Text, [Is].EqualTo("category: birds"))
     End Sub
 End Class
