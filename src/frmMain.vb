@@ -33,13 +33,14 @@ Friend Class frmMain
 
     Sub mnuCopy_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCopy.Click
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(txtEditor.SelectedText)
+        ' SetText refuses empty text, so with nothing selected the clipboard is just emptied.
+        If txtEditor.SelectedText <> "" Then My.Computer.Clipboard.SetText(txtEditor.SelectedText)
     End Sub
 
     Sub mnuCut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuCut.Click
 
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(txtEditor.SelectedText)
+        If txtEditor.SelectedText <> "" Then My.Computer.Clipboard.SetText(txtEditor.SelectedText)
         txtEditor.SelectedText = ""
         glbFileModifiedSinceLastSave = True
     End Sub

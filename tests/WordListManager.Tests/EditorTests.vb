@@ -86,6 +86,10 @@ Public Class EditorTests
         Main.mnuPaste_Click(Nothing, Nothing)
         Assert.That(Main.txtEditor.Text, [Is].EqualTo("catcat" & vbCrLf))
         Assert.That(glbFileModifiedSinceLastSave, [Is].True)
+        ' With nothing selected, copy and cut change nothing.
+        Main.mnuCopy_Click(Nothing, Nothing)
+        Main.mnuCut_Click(Nothing, Nothing)
+        Assert.That(Main.txtEditor.Text, [Is].EqualTo("catcat" & vbCrLf))
     End Sub
 
     <Test>
