@@ -13,7 +13,7 @@ Friend Class frmMain
 	''' with iCurrentTextChange between 0 and nTextChanges.
 	''' </summary>
 	Private TextState(10000) As String
-    Private TextInsertionPoint(10000) As Short
+    Private TextInsertionPoint(10000) As Integer
     Private nTextChanges As Short
 	Private iCurrentTextChange As Short 'points to element of TextState()
     Private UndoRedoOperation As Boolean
@@ -366,10 +366,10 @@ Oops2:
     ''' have open. Empty runs are dropped, so blank lines never reach the file.
     ''' </summary>
     Private Sub txtEditor_WriteVocabWords()
-        Dim beginIndex, CurIndex, StringLen As Short
+        Dim beginIndex, CurIndex, StringLen As Integer
         Dim CurChar As String
 
-        StringLen = CShort(Len(txtEditor.Text))
+        StringLen = Len(txtEditor.Text)
         beginIndex = 1
 
 
@@ -475,7 +475,7 @@ Oops2:
         iCurrentTextChange = CShort(iCurrentTextChange + 1)
         nTextChanges = iCurrentTextChange
         TextState(iCurrentTextChange) = txtEditor.Text
-        TextInsertionPoint(iCurrentTextChange) = CShort(txtEditor.SelectionStart)
+        TextInsertionPoint(iCurrentTextChange) = txtEditor.SelectionStart
     End Sub
 
     Private Sub PopUndoStack()

@@ -46,6 +46,14 @@ Public Class EditorTests
         Assert.That(MessageShown, [Is].EqualTo("Word list was saved."))
         Assert.That(Words(dir, "dogs"), [Is].EqualTo({"beagle", "pug", "collie"}))
         Assert.That(Lists(dir), Does.Contain("dogs"))
+
+        ' A list longer than 32767 characters takes a word at its end and is saved whole.
+        Main.txtEditor.Text = Replace(Space(1000), " ", StrDup(33, "a") & vbCrLf)
+        Main.txtEditor.Select(Main.txtEditor.TextLength, 0)
+        Main.txtEditor.SelectedText = "pug"
+        AnswerMessageBox()
+        Main.mnuSave_Click(Nothing, Nothing)
+        Assert.That(Words(dir, "dogs").Length, [Is].EqualTo(1001))
     End Sub
 
     <Test>
