@@ -24,7 +24,9 @@ Friend Class frmDelete
 		If ListString = "" Then Exit Sub
 		deleteCategory(ListString)
 		frmMain.lblVisibleHelp.Text = glbVisibleHelp(1)
-		glbFileModifiedSinceLastSave = False
+		' deleteCategory empties glbCurrentCategory when it deleted the open list. The edits of
+		' another list that is open stay unsaved.
+		If glbCurrentCategory = "" Then glbFileModifiedSinceLastSave = False
 		' Tells the caller a category was really deleted.
 		frmMain.userCanceled = False
 		Me.Close()

@@ -134,7 +134,11 @@ Public Class EditorTests
     Public Sub DeletingTheOpenListClearsTheEditor()
         FreshHost()
         OpenList("sports")
+        glbFileModifiedSinceLastSave = True
+        DeleteList("dogs")
+        Assert.That(glbFileModifiedSinceLastSave, [Is].True)
         DeleteList("sports")
+        Assert.That(glbFileModifiedSinceLastSave, [Is].False)
         Assert.That(glbCurrentCategory, [Is].EqualTo(""))
         Assert.That(Main.txtEditor.Visible, [Is].False)
         Assert.That(Main.mnuSave.Enabled, [Is].False)
