@@ -286,6 +286,8 @@ FileErrorHandler:
         Exit Sub
 
 couldNotImport:
+        ' File 5 is open when the failure came after the open, as with an empty file.
+        FileClose(5)
         MsgBox("couldn't open import file " & importFile)
         Exit Sub
 importNotOK:

@@ -59,9 +59,14 @@ Public Class ImportExportTests
     End Sub
 
     <Test>
-    Public Sub AFileThatDoesNotStartWithAsterisksIsRefused()
+    Public Sub AnEmptyFileOrOneThatDoesNotStartWithAsterisksIsRefused()
         Dim dir As String = FreshHost()
         Dim file As String = ImportFile("birds", "robin")
+        Dim empty As String = ImportFile()
+        AnswerMessageBox()
+        ImportCategories(empty)
+        Assert.That(MessageShown, [Is].EqualTo("couldn't open import file " & empty))
+        ' The empty file was closed again, so the next file is read.
         AnswerMessageBox()
         ImportCategories(file)
         Assert.That(MessageShown, [Is].EqualTo(file & " has errors in it."))
