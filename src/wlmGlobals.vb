@@ -170,9 +170,10 @@ Module wlmGlobals
         FileClose(5)
         Exit Sub
 ReadExistingList:
-        ' An empty result leads to creating the folder. From here any error ends the program with
-        ' the permission message.
-        firstcall = Dir(glbFingerspellerAppPath & "\Vocab Categories\")
+        ' Only a missing folder gives an empty result, and leads to creating it. GoTo -1 ends the
+        ' active handler, so that from here any error ends the program with the permission message.
+        firstcall = Dir(glbFingerspellerAppPath & "\Vocab Categories", FileAttribute.Directory)
+        On Error GoTo -1
         On Error GoTo FileErrorHandler
         If firstcall = "" Then
             MkDir(glbFingerspellerAppPath & "\Vocab Categories\")

@@ -16,4 +16,19 @@ Public Class StartTests
         WriteRegistry("[HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\App Paths\fstutor.exe]", """Other""=""/somewhere/fstutor.exe""")
         Assert.That(FindFingerspeller(), [Is].EqualTo(""))
     End Sub
+
+    <Test>
+    Public Sub WithoutAListFileTheCategoriesFolderIsMadeOnlyWhenMissing()
+        Dim dir As String = FreshHost()
+        Dim folder As String = Path.Combine(dir, "Vocab Categories")
+        System.IO.File.Delete(Path.Combine(dir, "VocabularyLists.txt"))
+        For Each f As String In Directory.GetFiles(folder)
+            System.IO.File.Delete(f)
+        Next
+        ReadInListOfCategories()
+        Assert.That(Directory.Exists(folder), [Is].True)
+        Directory.Delete(folder)
+        ReadInListOfCategories()
+        Assert.That(Directory.Exists(folder), [Is].True)
+    End Sub
 End Class
