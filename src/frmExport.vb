@@ -48,10 +48,11 @@ couldNotExport:
     End Sub
 
     ''' <summary>
-    ''' Runs on every activation, so the list is reread each time; clearing first keeps items from
-    ''' doubling up.
+    ''' Runs when the form is shown or hidden, so the list is reread for each showing, and the chosen
+    ''' lists survive the form being activated again, as after the file dialog; clearing first keeps
+    ''' items from doubling up.
     ''' </summary>
-    Private Sub frmExport_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmExport_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
         Dim j As Short
 
         ReadInListOfCategories()

@@ -17,9 +17,12 @@ Friend Class frmRename
     End Sub
 
     ''' <summary>
-    ''' Runs on every activation, so each showing starts with an empty box.
+    ''' Runs when the form is shown, so each showing starts with an empty box, and a name being typed
+    ''' survives the form being activated again. The box keeps the name when the form is hidden, as
+    ''' frmDuplicate reads it after the dialog has closed.
     ''' </summary>
-    Private Sub frmRename_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmRename_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible Then Exit Sub
         txtName.Text = ""
         txtName.Focus()
     End Sub

@@ -31,9 +31,10 @@ Friend Class frmSaveAs
 
 
     ''' <summary>
-    ''' Runs on every activation, so each showing starts with an empty box.
+    ''' Runs when the form is shown or hidden, so each showing starts with an empty box, and a name
+    ''' being typed or confirmed survives the form being activated again.
     ''' </summary>
-    Private Sub frmSaveAs_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmSaveAs_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
         txtName.Text = ""
         txtName.Focus()
     End Sub

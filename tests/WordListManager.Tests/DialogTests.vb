@@ -81,6 +81,8 @@ Public Class DialogTests
         Answer(Forms.frmReplaceReally, Sub()
                                            Assert.That(Forms.frmReplaceReally.Label1.Text, Does.StartWith("'sports' is already a category."))
                                            Forms.frmReplaceReally.cmdOK.PerformClick()
+                                           ' As on Windows, the closing dialog's owner is activated before its OK goes on.
+                                           Reactivate(Forms.frmSaveAs)
                                        End Sub)
         SaveAs("sports")
         Assert.That(Words(dir, "sports"), [Is].EqualTo({"beagle", "boxer", "collie", "poodle"}))

@@ -78,13 +78,20 @@ Module Host
                                            dialog.Activate()
                                            Return
                                        End If
-                                       GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {EventArgs.Empty})
+                                       Reactivate(dialog)
                                    End If
                                    timer.Stop()
                                    RemoveHandler dialog.Activated, onActivated
                                    act()
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Raises the Activated event that the window manager gives a form when it becomes active again.
+    ''' </summary>
+    Public Sub Reactivate(ByVal dialog As Form)
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {EventArgs.Empty})
     End Sub
 
     ''' <summary>

@@ -16,6 +16,8 @@ Public Class ImportExportTests
         Answer(Forms.frmExport, Sub()
                                     Forms.frmExport.List1.SelectedItems.Add("fish")
                                     Forms.frmExport.List1.SelectedItems.Add("birds")
+                                    ' As after the file dialog closes, the chosen lists stay chosen.
+                                    Reactivate(Forms.frmExport)
                                     Forms.frmExport.ExportCategories(file)
                                     Forms.frmExport.cmdCancel.PerformClick()
                                 End Sub)
