@@ -9,8 +9,9 @@ Friend Class frmMain
 	
 	Public ProgramMadeChange As Boolean
 	''' <summary>
-	''' Index 0 holds the text as last loaded or saved. Indices 1 to nTextChanges hold later states,
-	''' with iCurrentTextChange between 0 and nTextChanges.
+	''' Index 0 holds the text as last loaded or saved, or the oldest state kept once the history is
+	''' full. Indices 1 to nTextChanges hold later states, with iCurrentTextChange between 0 and
+	''' nTextChanges.
 	''' </summary>
 	Private TextState(10000) As String
     Private TextInsertionPoint(10000) As Integer
@@ -469,9 +470,14 @@ Oops2:
 
     ''' <summary>
     ''' A new change always becomes the top state, so any states that could have been redone are
-    ''' lost.
+    ''' lost. When all slots are in use, the oldest state is dropped to make room.
     ''' </summary>
     Private Sub PushUndoStack()
+        If iCurrentTextChange = UBound(TextState) Then
+            Array.Copy(TextState, 1, TextState, 0, UBound(TextState))
+            Array.Copy(TextInsertionPoint, 1, TextInsertionPoint, 0, UBound(TextInsertionPoint))
+            iCurrentTextChange = CShort(iCurrentTextChange - 1)
+        End If
         iCurrentTextChange = CShort(iCurrentTextChange + 1)
         nTextChanges = iCurrentTextChange
         TextState(iCurrentTextChange) = txtEditor.Text
