@@ -43,8 +43,8 @@ Partial Friend Class frmPermissions
     ''' </summary>
     Const BCM_SETSHIELD As UInteger = &H160C
 
-    Private Sub frmPassword_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' remind them why we are doing this.
+    Private Sub frmPassword_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' remind them why we are doing this, once, and not again each time the form is activated.
         Label1.Text &= Environment.NewLine & "You need to be in administrator mode to continue."
         ' The shield is only drawn on buttons that use system style, so this must come before the
         ' message.
