@@ -117,13 +117,14 @@ Module wlmGlobals
     End Sub
 
     ''' <summary>
-    ''' The rule for a typed category name: letters, space and backspace are kept only while the box
-    ''' holds fewer than 15 characters, and any other key is refused with a flash and beeps.
+    ''' The rule for a typed category name: letters and space are kept only while the name stays within
+    ''' 15 characters (what they type over goes), backspace always, and any other key is refused with
+    ''' a flash and beeps.
     ''' </summary>
     Public Sub NameKeyPress(ByRef txtName As TextBox, ByVal eventArgs As KeyPressEventArgs)
         Dim KeyAscii As Short = CShort(Asc(eventArgs.KeyChar))
 
-        If ((KeyAscii >= 97 And KeyAscii <= 122) Or (KeyAscii = 8) Or (KeyAscii = 32) Or (KeyAscii >= 65 And KeyAscii <= 90)) AndAlso Len(txtName.Text) < 15 Then
+        If (((KeyAscii >= 97 And KeyAscii <= 122) Or (KeyAscii = 32) Or (KeyAscii >= 65 And KeyAscii <= 90)) AndAlso Len(txtName.Text) - txtName.SelectionLength < 15) Or (KeyAscii = 8) Then
             'do nothing
         Else
             KeyAscii = 0
