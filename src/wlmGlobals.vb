@@ -375,7 +375,7 @@ importFailed:
                 ' DWORD bytes come least significant first, so reading from the end puts the high
                 ' byte first.
                 For i = Len(tmpVal) To 1 Step -1                 ' convert each bit
-                    KeyVal = KeyVal + Hex(Asc(Mid(tmpVal, i, 1)))    ' build value char. by char.
+                    KeyVal = KeyVal + Right("0" & Hex(Asc(Mid(tmpVal, i, 1))), 2) ' two hex digits a byte
                 Next
                 KeyVal = "&H" + KeyVal                          ' convert double word to string
             Case Else
