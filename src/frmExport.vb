@@ -48,12 +48,14 @@ couldNotExport:
     End Sub
 
     ''' <summary>
-    ''' Runs when the form is shown or hidden, so the list is reread for each showing, and the chosen
-    ''' lists survive the form being activated again, as after the file dialog; clearing first keeps
-    ''' items from doubling up.
+    ''' Runs when the form is shown, so the list is reread for each showing, and the chosen lists
+    ''' survive the form being activated again, as after the file dialog; clearing first keeps items
+    ''' from doubling up.
     ''' </summary>
     Private Sub frmExport_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
         Dim j As Short
+
+        If Not Visible Then Exit Sub
 
         ReadInListOfCategories()
         List1.Items.Clear()

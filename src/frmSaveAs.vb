@@ -31,10 +31,11 @@ Friend Class frmSaveAs
 
 
     ''' <summary>
-    ''' Runs when the form is shown or hidden, so each showing starts with an empty box, and a name
-    ''' being typed or confirmed survives the form being activated again.
+    ''' Runs when the form is shown, so each showing starts with an empty box, and a name being typed
+    ''' or confirmed survives the form being activated again.
     ''' </summary>
     Private Sub frmSaveAs_VisibleChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible Then Exit Sub
         txtName.Text = ""
         txtName.Focus()
     End Sub
