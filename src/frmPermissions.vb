@@ -35,7 +35,7 @@ Partial Friend Class frmPermissions
 
     End Sub
 
-    Private Sub frmPassword_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPermissions_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Label1.Text = "Welcome to Word List Manager." & Environment.NewLine
     End Sub
     ''' <summary>
@@ -43,7 +43,7 @@ Partial Friend Class frmPermissions
     ''' </summary>
     Const BCM_SETSHIELD As UInteger = &H160C
 
-    Private Sub frmPassword_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub frmPermissions_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' remind them why we are doing this, once, and not again each time the form is activated.
         Label1.Text &= Environment.NewLine & "You need to be in administrator mode to continue."
         ' The shield is only drawn on buttons that use system style, so this must come before the
