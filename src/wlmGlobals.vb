@@ -34,7 +34,7 @@ Module wlmGlobals
     ''' Reads the 32-bit view of the App Paths key directly, under the entry for fstutor.exe.
     ''' </summary>
     Const constRegKeyPathName As String = "SOFTWARE\Wow6432Node\Microsoft\Windows\CurrentVersion\App Paths\fstutor.exe"
-    Const constRegValSysInfo As String = "PATH"
+    Const constRegValPath As String = "PATH"
     Public Const HKEY_LOCAL_MACHINE As Integer = &H80000002
 
     Private Const KEY_QUERY_VALUE As Integer = 1
@@ -324,7 +324,7 @@ importFailed:
     ''' Returns True with the value text in KeyVal, or False with KeyVal set to "". The key is
     ''' opened for querying only.
     ''' </summary>
-    Function GetKeyValue(ByRef KeyRoot As Integer, ByRef KeyName As String, ByRef SubKeyRef As String, ByRef KeyVal As String) As Boolean
+    Function GetKeyValue(ByRef KeyRoot As Integer, ByRef KeyName As String, ByRef ValueName As String, ByRef KeyVal As String) As Boolean
         Dim i as Integer                                ' index counter
         Dim rc as Integer                               ' return number from API call
         Dim hKey as Integer                             ' handle to an open registry key
@@ -353,7 +353,7 @@ importFailed:
         ' Retrieve Registry Key Value...
         '-----------------------------------------------------------
 
-        rc = RegQueryValueEx(hKey, SubKeyRef, CInt(0), KeyValType, tmpVal, KeyValSize) 'get key value
+        rc = RegQueryValueEx(hKey, ValueName, CInt(0), KeyValType, tmpVal, KeyValSize) 'get key value
 
         If (rc <> ERROR_SUCCESS) Then GoTo GetKeyError
 
@@ -406,7 +406,7 @@ GetKeyError:      ' cleanup after an error has occured...
         FindFingerspeller = ""
 
 
-        If GetKeyValue(HKEY_LOCAL_MACHINE, constRegKeyPathName, constRegValSysInfo, temp) Then
+        If GetKeyValue(HKEY_LOCAL_MACHINE, constRegKeyPathName, constRegValPath, temp) Then
             FindFingerspeller = System.IO.Path.GetDirectoryName(temp)
         End If
 
