@@ -261,7 +261,7 @@ ImportCanceled:
         End If
 
         ' Indexes nTextChanges at most, because of the check above.
-        iCurrentTextChange = CShort(iCurrentTextChange + 1)
+        iCurrentTextChange = iCurrentTextChange + 1
         ' Set before Text is assigned so the TextChanged event it raises skips the push.
         UndoRedoOperation = True
         txtEditor.Text = TextState(iCurrentTextChange)
@@ -476,9 +476,9 @@ Oops2:
         If iCurrentTextChange = UBound(TextState) Then
             Array.Copy(TextState, 1, TextState, 0, UBound(TextState))
             Array.Copy(TextInsertionPoint, 1, TextInsertionPoint, 0, UBound(TextInsertionPoint))
-            iCurrentTextChange = CShort(iCurrentTextChange - 1)
+            iCurrentTextChange = iCurrentTextChange - 1
         End If
-        iCurrentTextChange = CShort(iCurrentTextChange + 1)
+        iCurrentTextChange = iCurrentTextChange + 1
         nTextChanges = iCurrentTextChange
         TextState(iCurrentTextChange) = txtEditor.Text
         TextInsertionPoint(iCurrentTextChange) = txtEditor.SelectionStart
@@ -489,7 +489,7 @@ Oops2:
             FlashNBeep(txtEditor)
             Exit Sub
         End If
-        iCurrentTextChange = CShort(iCurrentTextChange - 1)
+        iCurrentTextChange = iCurrentTextChange - 1
         UndoRedoOperation = True
         txtEditor.Text = TextState(iCurrentTextChange)
         txtEditor.SelectionStart = TextInsertionPoint(iCurrentTextChange)
@@ -536,7 +536,7 @@ Oops2:
         Call ReadInListOfCategories()
         Call InitializeVisibleHelpStrings()
 
-        lblVisibleHelp.Text = glbVisibleHelp(CShort(1))
+        lblVisibleHelp.Text = glbVisibleHelp(1)
 
 
         txtEditor.Visible = False

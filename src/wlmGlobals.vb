@@ -122,7 +122,7 @@ Module wlmGlobals
     ''' a flash and beeps.
     ''' </summary>
     Public Sub NameKeyPress(ByRef txtName As TextBox, ByVal eventArgs As KeyPressEventArgs)
-        Dim KeyAscii As Short = CShort(Asc(eventArgs.KeyChar))
+        Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
         If (((KeyAscii >= 97 And KeyAscii <= 122) Or (KeyAscii = 32) Or (KeyAscii >= 65 And KeyAscii <= 90)) AndAlso Len(txtName.Text) - txtName.SelectionLength < 15) Or (KeyAscii = 8) Then
             'do nothing
@@ -337,7 +337,7 @@ importFailed:
         '------------------------------------------------------------
 
 
-        rc = RegOpenKeyEx(KeyRoot, KeyName, CInt(0), KEY_QUERY_VALUE, hKey) ' open the key
+        rc = RegOpenKeyEx(KeyRoot, KeyName, 0, KEY_QUERY_VALUE, hKey) ' open the key
 
 
         If (rc <> ERROR_SUCCESS) Then GoTo GetKeyError
@@ -353,7 +353,7 @@ importFailed:
         ' Retrieve Registry Key Value...
         '-----------------------------------------------------------
 
-        rc = RegQueryValueEx(hKey, ValueName, CInt(0), KeyValType, tmpVal, KeyValSize) 'get key value
+        rc = RegQueryValueEx(hKey, ValueName, 0, KeyValType, tmpVal, KeyValSize) 'get key value
 
         If (rc <> ERROR_SUCCESS) Then GoTo GetKeyError
 
