@@ -36,7 +36,6 @@ Friend Class frmDelete
 	Private Sub deleteCategory(ByRef Category As String)
 		Dim CategoryIndex As Short
 		Dim CategoryFileName As String
-		Dim TreeViewChanged As Boolean
 		
 		On Error GoTo ErrorHandler
 		' OpenMode.Output truncates VocabularyLists.txt. The list is rebuilt from
@@ -77,8 +76,6 @@ Friend Class frmDelete
 			frmMain.lblCategoryLabel.Text = ""
 			
 			glbCurrentCategory = ""
-			
-			TreeViewChanged = True
 			
 			frmMain.txtEditor.Text = ""
 			

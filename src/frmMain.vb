@@ -4,7 +4,6 @@ Friend Class frmMain
 	Inherits System.Windows.Forms.Form
 	
 	
-	Private strPasteBuffer As String
     
 	
 	Public ProgramMadeChange As Boolean
@@ -239,10 +238,6 @@ ImportCanceled:
     End Sub
 
     Sub mnuPaste_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPaste.Click
-        Dim Clip1 As DataObject
-
-        Clip1 = New DataObject(DataFormats.StringFormat)
-
         Dim iData As IDataObject
         iData = Clipboard.GetDataObject()
 
@@ -502,8 +497,6 @@ Oops2:
     Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
 
-        Dim UserName As String = ""
-
         glbFingerspellerAppPath = ""
         glbFingerspellerAppPath = FindFingerspeller()
 
@@ -543,7 +536,6 @@ Oops2:
 
         ProgramMadeChange = False
 
-        strPasteBuffer = ""
         glbFileModifiedSinceLastSave = False
         lblCategoryLabel.Text = ""
 
