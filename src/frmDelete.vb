@@ -105,7 +105,7 @@ Cant_Delete_File:
 		List1.Items.Clear()
 		
 		For index = 1 To glbNumVocabPathNames
-			List1.Items.Add((glbVocabPathNames(index)))
+			List1.Items.Add(glbVocabPathNames(index))
 		Next index
 	End Sub
 	

@@ -323,7 +323,7 @@ ImportCanceled:
         Next i
         ' A result of zero or less counts as not yet listed. The new category is then appended in
         ' lowercase.
-        If Inlist((glbCurrentCategory), (glbVocabPathNames), (glbNumVocabPathNames)) <= 0 Then
+        If Inlist(glbCurrentCategory, glbVocabPathNames, glbNumVocabPathNames) <= 0 Then
             PrintLine(6, LCase(glbCurrentCategory))
         End If
         FileClose(6)

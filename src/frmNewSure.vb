@@ -24,8 +24,6 @@ Friend Class frmNewSure
     ''' Runs on every activation, so the question always shows the name currently in frmAddCategory.
     ''' </summary>
     Private Sub frmNewSure_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
-        Dim name As String = frmAddCategory.txtName.Text
-        Dim question As String = "'" & name & "' is already a category." & Environment.NewLine & "Do you want to make a new version or edit the current one?"
-        Label1.Text = question
+        Label1.Text = "'" & frmAddCategory.txtName.Text & "' is already a category." & Environment.NewLine & "Do you want to make a new version or edit the current one?"
     End Sub
 End Class
