@@ -23,7 +23,7 @@ Partial Class frmMain
     Public WithEvents mnuDashes As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mnuImport As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
-    Public WithEvents mnuDahes3 As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuDashes3 As System.Windows.Forms.ToolStripSeparator
     Public WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Public WithEvents mnuUndo As System.Windows.Forms.ToolStripMenuItem
@@ -60,7 +60,7 @@ Partial Class frmMain
         Me.mnuDashes = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuImport = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuExport = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuDahes3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuDashes3 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuEdit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuUndo = New System.Windows.Forms.ToolStripMenuItem()
@@ -91,7 +91,7 @@ Partial Class frmMain
         '
         'mnuFile
         '
-        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuOpen, Me.mnuSave, Me.mnuSaveAs, Me.mnuDashes, Me.mnuImport, Me.mnuExport, Me.mnuDahes3, Me.mnuExit})
+        Me.mnuFile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuOpen, Me.mnuSave, Me.mnuSaveAs, Me.mnuDashes, Me.mnuImport, Me.mnuExport, Me.mnuDashes3, Me.mnuExit})
         Me.mnuFile.Name = "mnuFile"
         Me.mnuFile.Size = New System.Drawing.Size(37, 20)
         Me.mnuFile.Text = "&File"
@@ -144,10 +144,10 @@ Partial Class frmMain
         Me.mnuExport.Size = New System.Drawing.Size(205, 22)
         Me.mnuExport.Text = "&Export Word Lists"
         '
-        'mnuDahes3
+        'mnuDashes3
         '
-        Me.mnuDahes3.Name = "mnuDahes3"
-        Me.mnuDahes3.Size = New System.Drawing.Size(202, 6)
+        Me.mnuDashes3.Name = "mnuDashes3"
+        Me.mnuDashes3.Size = New System.Drawing.Size(202, 6)
         '
         'mnuExit
         '

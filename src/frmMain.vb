@@ -314,7 +314,7 @@ ImportCanceled:
 
     Public Sub txtEditor_SaveEntries()
 
-        On Error GoTo Oops1
+        On Error GoTo ListFileFailed
         ' The whole list file is rewritten from memory before the category file is written.
         FileOpen(6, glbFingerspellerAppPath & "\VocabularyLists.txt", OpenMode.Output) 'unless directory was messed with
         Dim i As Short
@@ -334,7 +334,7 @@ ImportCanceled:
         FileName = glbFingerspellerAppPath & "\Vocab Categories\" & LCase(glbCurrentCategory) & ".txt"
 
         ' From here on a failure reports the category file instead of the list file.
-        On Error GoTo Oops2
+        On Error GoTo CategoryFileFailed
 
 
         FileOpen(6, FileName, OpenMode.Output)
@@ -347,12 +347,12 @@ ImportCanceled:
         SetUpUndoStack()
         Exit Sub
 ' Both handlers end the whole program, so a failed save never returns to the caller.
-Oops1:
+ListFileFailed:
         ' Keeps an error in the message box from jumping back into this handler.
         On Error Resume Next
         MsgBox("could not write VocabularyLists.txt.  Do you have permission?", MsgBoxStyle.Critical)
         End
-Oops2:
+CategoryFileFailed:
         On Error Resume Next
         MsgBox("could not write " & FileName & ".  Do you have permissions?", MsgBoxStyle.Critical)
         End

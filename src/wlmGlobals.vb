@@ -146,7 +146,7 @@ Module wlmGlobals
     Public Sub ReadInListOfCategories()
         Dim catFileName As String
         Dim nextCat As String
-        Dim firstcall As String
+        Dim categoriesFolder As String
 
         On Error GoTo ReadExistingList
 
@@ -173,10 +173,10 @@ Module wlmGlobals
 ReadExistingList:
         ' Only a missing folder gives an empty result, and leads to creating it. GoTo -1 ends the
         ' active handler, so that from here any error ends the program with the permission message.
-        firstcall = Dir(glbFingerspellerAppPath & "\Vocab Categories", FileAttribute.Directory)
+        categoriesFolder = Dir(glbFingerspellerAppPath & "\Vocab Categories", FileAttribute.Directory)
         On Error GoTo -1
         On Error GoTo FileErrorHandler
-        If firstcall = "" Then
+        If categoriesFolder = "" Then
             MkDir(glbFingerspellerAppPath & "\Vocab Categories\")
         End If
         Exit Sub
